@@ -24,7 +24,7 @@ Partial Public Class FenPrincipal
     Private Sub FenPaqInst_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Initialisations
         Dim IndCom As Integer               'Indice de scan des fichiers
-        Dim VersionFramework As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\NET Framework Setup\NDP\v4\full\", "Version", Nothing).ToString
+        Dim VersionFramework As String = CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\NET Framework Setup\NDP\v4\full\", "Version", Nothing))
         If VersionFramework = "" Then FenFrameWork.ShowDialog() 'Vérification de la présence du Framework
         LblSysteme.Text = My.Computer.Info.OSFullName & " - Framework : " & VersionFramework
         InitialisationsDebutApplication()
@@ -298,8 +298,8 @@ Partial Public Class FenPrincipal
     Private Function DansDossier(Base As String, Chemin As String) As Boolean
         'Vérifie que le chemin reste à l'intérieur du dossier de base
         Try
-            Dim Racine As String = IO.Path.GetFullPath(Base).TrimEnd("\"c) & "\"
-            Dim Complet As String = IO.Path.GetFullPath(Chemin).TrimEnd("\"c) & "\"
+            Dim Racine As String = IO.Path.GetFullPath(Base).Replace("/"c, "\"c).TrimEnd("\"c) & "\"
+            Dim Complet As String = IO.Path.GetFullPath(Chemin).Replace("/"c, "\"c).TrimEnd("\"c) & "\"
             Return Complet.StartsWith(Racine, StringComparison.OrdinalIgnoreCase)
         Catch
             Return False

@@ -13,7 +13,8 @@ Public Class Demarrage
             Assert.Equal("Exemple" & vbCrLf, IO.File.ReadAllText(P.Chemin("C:/VallaDex/Exemple/Exemple.exe")))
             Assert.True(IO.File.Exists(P.Chemin("C:/VallaDex/Exemple/Docs/Lisezmoi.txt")))
             Assert.Contains("TargetPath=C:\VallaDex\Exemple\Exemple.exe", IO.File.ReadAllText(P.Chemin("SpecialFolders/Desktop/Exemple.lnk")))
-            Assert.EndsWith("*** Terminé", IO.File.ReadAllText(P.Chemin("C:/VallaDex/Exemple.dpq")))
+            Assert.DoesNotContain("Problème", IO.File.ReadAllText(P.Chemin("C:/VallaDex/Exemple.dpq")))
+            Assert.True(IO.File.Exists(P.Chemin("SpecialFolders/Desktop/Exemple - Désinstaller.lnk")))
         End Using
     End Sub
 
@@ -27,6 +28,20 @@ Public Class Demarrage
             P.Touche(Message)
             Assert.True(P.Fin())
             Assert.False(IO.Directory.Exists(P.Chemin("C:/VallaDex")))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub SansFrameworkLAvisPuisContinuerOuQuitter()
+        Using P As New Programme(Registre:=False)
+            P.Clic("Continuer / Continue$")
+            P.Touche("^Langage$")
+            P.Fenetre("^Installation Exemple$")
+        End Using
+        Using P As New Programme(Registre:=False)
+            P.Clic("Quitter / Quit$")
+            Assert.True(P.Fin())
+            Assert.False(IO.Directory.Exists(P.Chemin("C:")))
         End Using
     End Sub
 

@@ -36,6 +36,31 @@ Public Class Programme
         Proc.BeginOutputReadLine()
     End Sub
 
+    ''' <summary>A package as the packaging program writes it for the application Exemple: each entry
+    ''' "subfolder|file name", the first being Exemple.exe, then the general files; each file holds its entry.</summary>
+    Public Shared Function Paquet(Entrees As String(), ParamArray Generaux As String()) As Byte()
+        Dim M As New IO.MemoryStream
+        Using W As New IO.BinaryWriter(M)
+            For Each S As String In {"Exemple", "Exemple d'application", "1.0.0", "Exemple", "VallaDex"}
+                W.Write(S)
+            Next
+            W.Write(Entrees.Length)
+            For Each E As String In Entrees
+                W.Write(E.Split("|"c)(0))
+                W.Write(E.Split("|"c)(1))
+                W.Write(E.Length)
+                W.Write(Text.Encoding.ASCII.GetBytes(E))
+            Next
+            W.Write(Generaux.Length)
+            For Each G As String In Generaux
+                W.Write(G)
+                W.Write(G.Length)
+                W.Write(Text.Encoding.ASCII.GetBytes(G))
+            Next
+        End Using
+        Return M.ToArray
+    End Function
+
     Public Function Chemin(Relatif As String) As String
         Return IO.Path.Combine(Dossier, Relatif)
     End Function
@@ -55,15 +80,14 @@ Public Class Programme
         Xdotool("mousemove --window " & Fenetre(Nom) & " 5 5 click 1")
     End Sub
 
-    ''' <summary>Waits for the window Nom, presses Touche (Return closes FenVersion and answers a message box),
-    ''' then waits for that window to go.</summary>
+    ''' <summary>Waits for the window Nom, then presses Touche (Return closes FenVersion and answers a message
+    ''' box) until that window goes.</summary>
     Public Sub Touche(Nom As String, Optional Touche As String = "Return")
         Dim Id As String = Fenetre(Nom)
-        Threading.Thread.Sleep(500)
-        Xdotool("key " & Touche)
         For i As Integer = 1 To 100
+            If i Mod 10 = 1 Then Xdotool("key " & Touche)
+            Threading.Thread.Sleep(200)
             If Not Xdotool("search --onlyvisible --name """ & Nom & """").Contains(Id) Then Exit Sub
-            Threading.Thread.Sleep(100)
         Next
     End Sub
 
