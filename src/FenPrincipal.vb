@@ -58,7 +58,7 @@ Partial Public Class FenPrincipal
         'verification choix repertoire installation
         Dim RepPgAppli As String = RechRepertoire.SelectedPath & RepPG
         With My.Computer.FileSystem
-            If Not .DirectoryExists(RepPgAppli) Then
+            If Not .DirectoryExists(RepPgAppli.Replace("\"c, IO.Path.DirectorySeparatorChar)) Then
                 Try
                     .CreateDirectory(RepPgAppli)
                 Catch
@@ -201,7 +201,7 @@ Partial Public Class FenPrincipal
         Dim nomfich As String
 
         'Avertissement si le dossier d'installation existe déjà
-        If My.Computer.FileSystem.DirectoryExists(RepInst.Text) Then
+        If My.Computer.FileSystem.DirectoryExists(RepInst.Text.Replace("\"c, IO.Path.DirectorySeparatorChar)) Then
             If MsgBox(TxtMsg("Existe") & vbCrLf & vbCrLf & RepInst.Text & vbCrLf & vbCrLf & TxtMsg("Continuer"), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, TitreAppli.Text) = MsgBoxResult.No Then Exit Sub
         End If
 
