@@ -45,4 +45,13 @@ Public Class Demarrage
         End Using
     End Sub
 
+    <Fact>
+    Sub UneErreurInattendueDonneLeMessagePuisLeFichierDErreur()
+        Using P As New Programme(Ini:="Langage" & vbTab & "x" & vbTab & "1" & vbTab & "-")
+            P.Touche("^PaqInst - Erreur$")
+            Assert.True(P.Fin())
+            Assert.Contains("InvalidCastException", IO.File.ReadAllText(P.Chemin("PaqInst_Erreur.txt")))
+        End Using
+    End Sub
+
 End Class

@@ -21,12 +21,18 @@ Public Class Programme
     ''' <param name="Paquet">the package's bytes; stubs/Exemple.paq when Nothing</param>
     ''' <param name="Sans">a file of the working folder to leave out</param>
     ''' <param name="Registre">False: a registry without the .NET 4 Version</param>
-    Public Sub New(Optional Paquet As Byte() = Nothing, Optional Sans As String = "", Optional Registre As Boolean = True)
+    ''' <param name="Ini">the text of PaqInst.ini, when not the shipped one</param>
+    ''' <param name="Maison">HOME, the folder that the folder dialog offers as Personal</param>
+    Public Sub New(Optional Paquet As Byte() = Nothing, Optional Sans As String = "", Optional Registre As Boolean = True,
+                   Optional Ini As String = Nothing, Optional Maison As String = "maison")
         My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "src/bin/Release/net48"), Dossier)
         IO.File.WriteAllBytes(Chemin("Exemple.paq"), If(Paquet, IO.File.ReadAllBytes(IO.Path.Combine(Racine, "stubs/Exemple.paq"))))
         If Sans <> "" Then IO.File.Delete(Chemin(Sans))
+        If Ini IsNot Nothing Then IO.File.WriteAllText(Chemin("PaqInst.ini"), Ini, Text.Encoding.UTF8)
         If Registre Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "stubs/registry"), Chemin("registry"))
+        IO.Directory.CreateDirectory(Chemin("maison"))
         Dim Info As New ProcessStartInfo("mono", "PaqInst.exe") With {.WorkingDirectory = Dossier, .UseShellExecute = False, .RedirectStandardOutput = True}
+        Info.EnvironmentVariables("HOME") = Chemin(Maison)
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Info.EnvironmentVariables("MONO_REGISTRY_PATH") = Chemin("registry")
         Info.EnvironmentVariables("WSH_SPECIALFOLDERS") = Chemin("SpecialFolders")
@@ -76,8 +82,9 @@ Public Class Programme
         Throw New TimeoutException("Pas de fenêtre " & Nom & vbLf & Sortie.ToString)
     End Function
 
-    Public Sub Clic(Nom As String)
-        Xdotool("mousemove --window " & Fenetre(Nom) & " 5 5 click 1")
+    ''' <summary>Clicks at X, Y from the top left of the window Nom.</summary>
+    Public Sub Clic(Nom As String, Optional X As Integer = 5, Optional Y As Integer = 5)
+        Xdotool("mousemove --window " & Fenetre(Nom) & " " & X & " " & Y & " click 1")
     End Sub
 
     ''' <summary>Waits for the window Nom, then presses Touche (Return closes FenVersion and answers a message
@@ -95,7 +102,12 @@ Public Class Programme
         Return Proc.WaitForExit(30000)
     End Function
 
-    Private Shared Function Xdotool(Args As String) As String
+    ''' <summary>The value of a setting in the working folder's PaqInst.ini.</summary>
+    Public Function Reglage(Cle As String) As String
+        Return IO.File.ReadAllLines(Chemin("PaqInst.ini")).First(Function(L) L.StartsWith(Cle & vbTab)).Split(vbTab(0))(1)
+    End Function
+
+    Public Shared Function Xdotool(Args As String) As String
         Using P As Process = Process.Start(New ProcessStartInfo("xdotool", Args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
             Dim S As String = P.StandardOutput.ReadToEnd
             P.WaitForExit()
