@@ -272,7 +272,7 @@ Partial Class FenPrincipal
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "FenPrincipal"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Tag = "Cacher"
         Me.Text = "Installation d'application"
         Me.FrmRaccourcis.ResumeLayout(False)

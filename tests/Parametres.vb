@@ -33,10 +33,15 @@ Public Class Parametres
     End Sub
 
     <Fact>
-    Sub QuitterEnregistreLaPositionEtLeLangagePuisFinit()
-        Using P As New Programme()
+    Sub SOuvreALaPositionDuIniPuisQuitterEnregistreLaNouvelleEtLeLangage()
+        Dim Ini As String = IO.File.ReadAllText(IO.Path.Combine(Programme.Racine, "src/PaqInst.ini")).Replace("FP_PosX" & vbTab & "200", "FP_PosX" & vbTab & "420").Replace("FP_PosY" & vbTab & "150", "FP_PosY" & vbTab & "260")
+        Using P As New Programme(Ini:=Ini)
             P.Touche("^Langage$")
-            Dim Geometrie As String = Programme.Xdotool("getwindowgeometry " & P.Fenetre("^Installation Exemple$"))
+            Dim Id As String = P.Fenetre("^Installation Exemple$")
+            Assert.Contains("Position: 420,260 ", Programme.Xdotool("getwindowgeometry " & Id))
+            Programme.Xdotool("windowmove " & Id & " 300 200")
+            Threading.Thread.Sleep(500)
+            Dim Geometrie As String = Programme.Xdotool("getwindowgeometry " & Id)
             P.Clic("^Installer$", 440, 5)
             Assert.True(P.Fin())
             Assert.Contains("Position: " & P.Reglage("FP_PosX") & "," & P.Reglage("FP_PosY") & " ", Geometrie)
