@@ -88,11 +88,11 @@ Public Class Programme
     End Sub
 
     ''' <summary>Waits for the window Nom, then presses Touche (Return closes FenVersion and answers a message
-    ''' box) until that window goes.</summary>
+    ''' box) with the pointer on it, where a key goes with no window manager, until that window goes.</summary>
     Public Sub Touche(Nom As String, Optional Touche As String = "Return")
         Dim Id As String = Fenetre(Nom)
         For i As Integer = 1 To 100
-            If i Mod 10 = 1 Then Xdotool("key " & Touche)
+            If i Mod 10 = 1 Then Xdotool("mousemove --window " & Id & " 5 5 key " & Touche)
             Threading.Thread.Sleep(200)
             If Not Xdotool("search --onlyvisible --name """ & Nom & """").Contains(Id) Then Exit Sub
         Next
