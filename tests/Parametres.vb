@@ -41,10 +41,10 @@ Public Class Parametres
             Assert.Contains("Position: 420,260 ", Programme.Xdotool("getwindowgeometry " & Id))
             Programme.Xdotool("windowmove " & Id & " 300 200")
             Threading.Thread.Sleep(500)
-            Dim Geometrie As String = Programme.Xdotool("getwindowgeometry " & Id)
             P.Clic("^Installer$", 440, 5)
             Assert.True(P.Fin())
-            Assert.Contains("Position: " & P.Reglage("FP_PosX") & "," & P.Reglage("FP_PosY") & " ", Geometrie)
+            Assert.Equal("300", P.Reglage("FP_PosX"))
+            Assert.Equal("200", P.Reglage("FP_PosY"))
             Assert.Equal("1", P.Reglage("Langage"))
             Assert.False(IO.Directory.Exists(P.Chemin("C:/VallaDex/Exemple")))
         End Using
