@@ -21,7 +21,7 @@ Module Communs
 
         Try
             ' Every later lookup needs this table, so a missing .ini stops the program here.
-            ParamInit = Split(My.Computer.FileSystem.ReadAllText(Nom & ".ini", System.Text.Encoding.UTF7), vbCrLf)
+            ParamInit = Split(My.Computer.FileSystem.ReadAllText(Nom & ".ini", System.Text.Encoding.UTF8), vbCrLf)
         Catch
             MsgBox("Fichier " & Nom & ".ini non trouvé !!!" & vbCrLf & vbCrLf & "File " & Nom & ".ini not found !!!", MsgBoxStyle.Critical, "Application - Erreur - Error")
             End
@@ -32,7 +32,7 @@ Module Communs
         NumLangage = CInt(LitInit("Langage"))
 
         Try
-            ListeMessages = Split(My.Computer.FileSystem.ReadAllText(Nom & ".lng", System.Text.Encoding.UTF7), vbCrLf)
+            ListeMessages = Split(My.Computer.FileSystem.ReadAllText(Nom & ".lng", System.Text.Encoding.UTF8), vbCrLf)
         Catch
             MsgBox("Fichier " & Nom & ".lng non trouvé !!!" & vbCrLf & vbCrLf & "File " & Nom & ".lng not found !!!", MsgBoxStyle.Critical, "Application - Erreur - Error")
             End

@@ -88,7 +88,7 @@ Friend Class FenVersion
 				NomFich = "_ver.txt"
 			End If
 			Try
-				TexteFichier.Text = My.Computer.FileSystem.ReadAllText(My.Application.Info.AssemblyName & "_" & Mid(RenvoieNomLangage(NumLangage), 1, 2) & NomFich, System.Text.Encoding.UTF7)
+				TexteFichier.Text = My.Computer.FileSystem.ReadAllText(My.Application.Info.AssemblyName & "_" & Mid(RenvoieNomLangage(NumLangage), 1, 2) & NomFich, System.Text.Encoding.UTF8)
 			Catch
 				TexteFichier.Text = ""
 			End Try

@@ -46,6 +46,7 @@ Public Class Parametres
             Assert.Equal("300", P.Reglage("FP_PosX"))
             Assert.Equal("200", P.Reglage("FP_PosY"))
             Assert.Equal("1", P.Reglage("Langage"))
+            Assert.Equal("Afficher", P.Reglage("RàZ"))
             Assert.False(IO.Directory.Exists(P.Chemin("C:/VallaDex/Exemple")))
         End Using
     End Sub

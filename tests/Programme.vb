@@ -21,14 +21,14 @@ Public Class Programme
     ''' <param name="Paquet">the package's bytes; stubs/Exemple.paq when Nothing</param>
     ''' <param name="Sans">a file of the working folder to leave out</param>
     ''' <param name="Registre">False: a registry without the .NET 4 Version</param>
-    ''' <param name="Ini">the text of PaqInst.ini, when not the shipped one</param>
+    ''' <param name="Ini">the text of PaqInst.ini, when not the shipped one, in UTF-8 without BOM as many editors save it</param>
     ''' <param name="Maison">HOME, the folder that the folder dialog offers as Personal</param>
     Public Sub New(Optional Paquet As Byte() = Nothing, Optional Sans As String = "", Optional Registre As Boolean = True,
                    Optional Ini As String = Nothing, Optional Maison As String = "maison")
         My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "src/bin/Release/net48"), Dossier)
         IO.File.WriteAllBytes(Chemin("Exemple.paq"), If(Paquet, IO.File.ReadAllBytes(IO.Path.Combine(Racine, "stubs/Exemple.paq"))))
         If Sans <> "" Then IO.File.Delete(Chemin(Sans))
-        If Ini IsNot Nothing Then IO.File.WriteAllText(Chemin("PaqInst.ini"), Ini, Text.Encoding.UTF8)
+        If Ini IsNot Nothing Then IO.File.WriteAllText(Chemin("PaqInst.ini"), Ini, New Text.UTF8Encoding(False))
         If Registre Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "stubs/registry"), Chemin("registry"))
         IO.Directory.CreateDirectory(Chemin("maison"))
         Dim Info As New ProcessStartInfo("mono", "PaqInst.exe") With {.WorkingDirectory = Dossier, .UseShellExecute = False, .RedirectStandardOutput = True}
