@@ -252,7 +252,9 @@ Partial Public Class FenPrincipal
                 Next
                 .Close()            'On ferme le fichier
             End With
-        Catch
+        Catch ex As Exception
+            LogDesinst &= "***** " & ex.Message & vbCrLf
+            Erreur = True
         End Try
 
         'Création des raccourcis si options choisies

@@ -17,6 +17,15 @@ Public Class Installation
             Assert.Contains("TargetPath=C:\VallaDex\Exemple\Exemple.exe", IO.File.ReadAllText(P.Chemin("SpecialFolders/Desktop/Exemple.lnk")))
             Assert.Contains("TargetPath=C:\VallaDex\\PaqDesinst.exe" & vbLf & "Arguments=Exemple", IO.File.ReadAllText(P.Chemin("SpecialFolders/Desktop/Exemple - Désinstaller.lnk")))
         End Using
+        Dim Tronque As Byte() = Programme.Paquet({"|Exemple.exe"}, "PaqDesinst.exe", "Aide.txt")
+        Using P As New Programme(Tronque.Take(Tronque.Length - 12).ToArray)
+            P.Touche("^Langage$")
+            P.Clic("^Installer$")
+            P.Touche("^PaqInst$")
+            Assert.True(P.Fin())
+            Assert.Contains("***** ", IO.File.ReadAllText(P.Chemin("C:/VallaDex/Exemple.dpq")))
+            Assert.Contains("Notepad.exe C:\VallaDex\Exemple.dpq", P.Sortie.ToString)
+        End Using
     End Sub
 
     <Fact>
