@@ -150,7 +150,7 @@ Partial Public Class FenPrincipal
 
     Private Sub ChargePaq()
         'Lecture des paramètres d'installation
-        With New System.IO.BinaryReader(System.IO.File.Open(NomFichPaq, IO.FileMode.Open))
+        With New System.IO.BinaryReader(System.IO.File.Open(NomFichPaq, IO.FileMode.Open, IO.FileAccess.Read))
             NomApp = .ReadString
             Text = TxtMsg("Install") & " " & NomApp
             TitreAppli.Text = .ReadString
@@ -211,7 +211,7 @@ Partial Public Class FenPrincipal
 
         'Lecture du fichier paq sauvegardé et création des repertoires et fichiers
         Try
-            With New IO.BinaryReader(System.IO.File.Open(NomFichPaq, IO.FileMode.Open))
+            With New IO.BinaryReader(System.IO.File.Open(NomFichPaq, IO.FileMode.Open, IO.FileAccess.Read))
                 'lecture des données général
                 NomApp = .ReadString
                 nomfich = .ReadString

@@ -2,7 +2,7 @@ Public Class Demarrage
 
     <Fact>
     Sub DemarreSurLePaquetPuisInstalleAvecLesOptionsParDefaut()
-        Using P As New Programme()
+        Using P As New Programme(LectureSeule:=True)
             P.Touche("^Langage$")
             P.Fenetre("^Installation Exemple$")
             P.Fenetre("^Exemple d'application$")

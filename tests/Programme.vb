@@ -23,11 +23,13 @@ Public Class Programme
     ''' <param name="Registre">False: a registry without the .NET 4 Version</param>
     ''' <param name="Ini">the text of PaqInst.ini, when not the shipped one, in UTF-8 without BOM as many editors save it</param>
     ''' <param name="Maison">HOME, the folder that the folder dialog offers as Personal</param>
+    ''' <param name="LectureSeule">True: the package can only be read, even by root (chattr +i)</param>
     Public Sub New(Optional Paquet As Byte() = Nothing, Optional Sans As String = "", Optional Registre As Boolean = True,
-                   Optional Ini As String = Nothing, Optional Maison As String = "maison")
+                   Optional Ini As String = Nothing, Optional Maison As String = "maison", Optional LectureSeule As Boolean = False)
         My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "src/bin/Release/net48"), Dossier)
         IO.File.WriteAllBytes(Chemin("Exemple.paq"), If(Paquet, IO.File.ReadAllBytes(IO.Path.Combine(Racine, "stubs/Exemple.paq"))))
         If Sans <> "" Then IO.File.Delete(Chemin(Sans))
+        If LectureSeule Then Chattr("+i")
         If Ini IsNot Nothing Then IO.File.WriteAllText(Chemin("PaqInst.ini"), Ini, New Text.UTF8Encoding(False))
         If Registre Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "stubs/registry"), Chemin("registry"))
         IO.Directory.CreateDirectory(Chemin("maison"))
@@ -115,8 +117,13 @@ Public Class Programme
         End Using
     End Function
 
+    Private Sub Chattr(Mode As String)
+        If IO.File.Exists(Chemin("Exemple.paq")) Then Process.Start(New ProcessStartInfo("chattr", Mode & " Exemple.paq") With {.WorkingDirectory = Dossier, .UseShellExecute = False}).WaitForExit()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Proc.HasExited Then Proc.Kill()
+        Chattr("-i")
         IO.Directory.Delete(Dossier, True)
     End Sub
 
