@@ -9,6 +9,7 @@ Public Class Programme
     Public ReadOnly Dossier As String = IO.Path.Combine(IO.Path.GetTempPath(), "paqinst-" & Guid.NewGuid.ToString("N"))
     Public ReadOnly Sortie As New Text.StringBuilder
     Private ReadOnly Proc As Process
+    Private ReadOnly LectureSeule As Boolean
 
     Private Shared Function TrouveRacine() As String
         Dim D As String = AppDomain.CurrentDomain.BaseDirectory
@@ -29,6 +30,7 @@ Public Class Programme
         My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "src/bin/Release/net48"), Dossier)
         IO.File.WriteAllBytes(Chemin("Exemple.paq"), If(Paquet, IO.File.ReadAllBytes(IO.Path.Combine(Racine, "stubs/Exemple.paq"))))
         If Sans <> "" Then IO.File.Delete(Chemin(Sans))
+        Me.LectureSeule = LectureSeule
         If LectureSeule Then Chattr("+i")
         If Ini IsNot Nothing Then IO.File.WriteAllText(Chemin("PaqInst.ini"), Ini, New Text.UTF8Encoding(False))
         If Registre Then My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(Racine, "stubs/registry"), Chemin("registry"))
@@ -118,12 +120,12 @@ Public Class Programme
     End Function
 
     Private Sub Chattr(Mode As String)
-        If IO.File.Exists(Chemin("Exemple.paq")) Then Process.Start(New ProcessStartInfo("chattr", Mode & " Exemple.paq") With {.WorkingDirectory = Dossier, .UseShellExecute = False}).WaitForExit()
+        Process.Start(New ProcessStartInfo("chattr", Mode & " Exemple.paq") With {.WorkingDirectory = Dossier, .UseShellExecute = False}).WaitForExit()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Proc.HasExited Then Proc.Kill()
-        Chattr("-i")
+        If LectureSeule Then Chattr("-i")
         IO.Directory.Delete(Dossier, True)
     End Sub
 
