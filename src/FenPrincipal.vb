@@ -21,7 +21,7 @@ Partial Public Class FenPrincipal
 
 #Region "Opérations à la lecture ou fermeture du formulaire"
 
-    Private Sub FenPaqInst_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FenPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Initialisations
         Dim IndCom As Integer               'Indice de scan des fichiers
         Dim VersionFramework As String = CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\NET Framework Setup\NDP\v4\full\", "Version", Nothing))
