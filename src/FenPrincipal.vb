@@ -214,10 +214,10 @@ Partial Public Class FenPrincipal
             With New IO.BinaryReader(System.IO.File.Open(NomFichPaq, IO.FileMode.Open, IO.FileAccess.Read))
                 'lecture des données général
                 NomApp = .ReadString
-                nomfich = .ReadString
-                nomfich = .ReadString
-                nomfich = .ReadString
-                nomfich = .ReadString
+                .ReadString()
+                .ReadString()
+                .ReadString()
+                .ReadString()
                 nbrRep = .ReadInt32
                 'creation du repertoire de sauvegarde et du repertoire d'installation
                 CreationRepertoire(RechRepertoire.SelectedPath & RepPG, RempliEspaces(TxtMsg("Dossier")))
