@@ -121,7 +121,7 @@ Partial Public Class FenPrincipal
             'Rechercher les raccourcis existants
             LstProgrammes.Items.Clear()
             With My.Computer.FileSystem
-                For indice = 0 To .GetDirectories(RepPrg).Count - 1 Step 1
+                For indice = 0 To .GetDirectories(RepPrg).Count - 1
                     LstProgrammes.Items.Add(Mid(.GetDirectories(RepPrg)(indice), Len(RepPrg) + 2))
                 Next
             End With
@@ -344,7 +344,7 @@ Partial Public Class FenPrincipal
                     .WindowStyle = 1
                     .Description = FileVersionInfo.GetVersionInfo(Chemin).FileDescription
                     .WorkingDirectory = RepAppExe
-                    .IconLocation = Chemin & ", " & "0"
+                    .IconLocation = Chemin & ", 0"
                     .Save()
                 End With
                 LogDesinst &= RempliEspaces(TxtMsg("Raccourci")) & RepCreRac & "\" & NomAppExe & ".lnk" & vbCrLf
@@ -365,7 +365,7 @@ Partial Public Class FenPrincipal
                     .WindowStyle = 1
                     .Description = FileVersionInfo.GetVersionInfo(Chemin).FileDescription
                     .WorkingDirectory = RechRepertoire.SelectedPath & RepPG
-                    .IconLocation = Chemin & ", " & "0"
+                    .IconLocation = Chemin & ", 0"
                     .Save()
                 End With
                 LogDesinst &= RempliEspaces(TxtMsg("Raccourci")) & RepCreRac & "\" & NomAppExe & TxtMsg("Désinstaller") & ".lnk" & vbCrLf

@@ -101,7 +101,7 @@ Friend Class FenVersion
 			Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
 			Me.Width = 305
 		End If
-		Me.Left = (My.Computer.Screen.Bounds.Width - (Me.Width)) / 2
+		Me.Left = (My.Computer.Screen.Bounds.Width - Me.Width) / 2
 	End Sub
 
 	''' <summary>
@@ -155,7 +155,7 @@ Friend Class FenVersion
 		End If
 		' Only wide layouts are remembered, so the narrow width of 305 never overwrites Largeur.
 		If Me.Width > 500 Then Largeur = Me.Width
-		Me.Left = (My.Computer.Screen.Bounds.Width - (Me.Width)) / 2
+		Me.Left = (My.Computer.Screen.Bounds.Width - Me.Width) / 2
 	End Sub
 
 	Private Sub LstLangages_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstLangages.SelectedIndexChanged
